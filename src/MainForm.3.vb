@@ -1,0 +1,3 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+End Class
