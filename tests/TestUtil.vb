@@ -1,0 +1,94 @@
+Imports Mono.Data.Sqlite
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Each test starts on a fresh account.mdb made from account.sql, and answers the MsgBox
+' dialogs its job shows.
+Public MustInherit Class DbTest
+    Protected Shared ReadOnly DbPath As String = IO.Path.Combine(Application.StartupPath, "account.mdb")
+    Public Shared Messages As New List(Of String)
+    Private Shared Answers As New Queue(Of DialogResult)
+    Private Shared WithEvents Presser As Timer
+
+    Protected Sub New()
+        If IO.File.Exists(DbPath) Then IO.File.Delete(DbPath)
+        Using conn As New SqliteConnection("Data Source=" & DbPath)
+            conn.Open()
+            Using cmd As New SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql")), conn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        Messages.Clear()
+        Answers.Clear()
+        Start.CuserName = "admin"
+        Start.CuserRight = 1
+        SyvoVik.MainForm.ISchange = False
+    End Sub
+
+    ' Queues the buttons that the next message boxes are answered with, in order; a box with no
+    ' answer queued gets OK.
+    Protected Shared Sub Answer(ParamArray results As DialogResult())
+        For Each r As DialogResult In results
+            Answers.Enqueue(r)
+        Next
+    End Sub
+
+    ' Runs the SQL on the test database (parameters by position) and gives the rows.
+    Protected Shared Function Query(ByVal sql As String, ParamArray values As Object()) As DataTable
+        Using conn As New SqliteConnection("Data Source=" & DbPath)
+            conn.Open()
+            Using cmd As New SqliteCommand(sql, conn)
+                For Each v As Object In values
+                    Dim p As SqliteParameter = cmd.CreateParameter()
+                    p.Value = v
+                    cmd.Parameters.Add(p)
+                Next
+                Dim dt As New DataTable
+                dt.Load(cmd.ExecuteReader())
+                Return dt
+            End Using
+        End Using
+    End Function
+
+    Protected Shared Function Scalar(ByVal sql As String, ParamArray values As Object()) As Object
+        Dim dt As DataTable = Query(sql, values)
+        If dt.Rows.Count = 0 Then Return Nothing
+        Return dt.Rows(0)(0)
+    End Function
+
+    Protected Shared Sub Exec(ByVal sql As String, ParamArray values As Object())
+        Query(sql, values)
+    End Sub
+
+    ' A class of the Jet stand-in compiled into the program (the framework has its own of that name).
+    Protected Shared Function NewOleDb(ByVal name As String, ParamArray args As Object()) As Object
+        Return Activator.CreateInstance(GetType(DB_Access).Assembly.GetType("System.Data.OleDb." & name), args)
+    End Function
+
+    ' Shows the form as the program does, so its Load runs, and keeps the dialog presser going.
+    Protected Shared Function Open(Of T As Form)(ByVal frm As T) As T
+        StartPresser()
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Protected Shared Sub StartPresser()
+        If Presser Is Nothing Then
+            Presser = New Timer
+            Presser.Interval = 50
+        End If
+        Presser.Start()
+    End Sub
+
+    Private Shared Sub Presser_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Presser.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim fld = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Messages.Add(CStr(fld.GetValue(f)))
+                f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+                Exit For
+            End If
+        Next
+    End Sub
+End Class
