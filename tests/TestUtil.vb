@@ -11,10 +11,14 @@ Public MustInherit Class DbTest
     Private Shared WithEvents Presser As Timer
 
     Protected Sub New()
-        If IO.File.Exists(DbPath) Then IO.File.Delete(DbPath)
+        ' The tables are dropped, not the file, since forms of earlier tests may hold it open.
+        Dim sql As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql"))
+        For Each r As DataRow In Query("select name from sqlite_master where type='table' and name not like 'sqlite%'").Rows
+            sql = "DROP TABLE " & r(0) & ";" & sql
+        Next
         Using conn As New SqliteConnection("Data Source=" & DbPath)
             conn.Open()
-            Using cmd As New SqliteCommand(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql")), conn)
+            Using cmd As New SqliteCommand(sql, conn)
                 cmd.ExecuteNonQuery()
             End Using
         End Using
