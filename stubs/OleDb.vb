@@ -163,6 +163,12 @@ Namespace Global.System.Data.OleDb
             Return cmd.ExecuteScalar()
         End Function
 
+        Public Function ExecuteReader() As Common.DbDataReader
+            Dim cmd As SqliteCommand = Prepare(CommandText, Parameters, Connection)
+            If Transaction IsNot Nothing Then cmd.Transaction = Transaction.Inner
+            Return cmd.ExecuteReader()
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class
