@@ -151,22 +151,22 @@ Namespace Global.System.Data.OleDb
             Return cmd
         End Function
 
-        Public Function ExecuteNonQuery() As Integer
+        Private Function Command() As SqliteCommand
             Dim cmd As SqliteCommand = Prepare(CommandText, Parameters, Connection)
             If Transaction IsNot Nothing Then cmd.Transaction = Transaction.Inner
-            Return cmd.ExecuteNonQuery()
+            Return cmd
+        End Function
+
+        Public Function ExecuteNonQuery() As Integer
+            Return Command().ExecuteNonQuery()
         End Function
 
         Public Function ExecuteScalar() As Object
-            Dim cmd As SqliteCommand = Prepare(CommandText, Parameters, Connection)
-            If Transaction IsNot Nothing Then cmd.Transaction = Transaction.Inner
-            Return cmd.ExecuteScalar()
+            Return Command().ExecuteScalar()
         End Function
 
         Public Function ExecuteReader() As Common.DbDataReader
-            Dim cmd As SqliteCommand = Prepare(CommandText, Parameters, Connection)
-            If Transaction IsNot Nothing Then cmd.Transaction = Transaction.Inner
-            Return cmd.ExecuteReader()
+            Return Command().ExecuteReader()
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
