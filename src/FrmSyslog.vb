@@ -49,7 +49,7 @@ Public Class FrmSyslog
         Call ShowText()
     End Sub
 
-    Private Sub dtdate_XY_ChangeSelectedValue()
+    Private Sub dtdate_XY_ChangeSelectedValue() Handles dtdate.XY_ChangeSelectedValue
         dtmain.Clear()
         ' Filters by user only when one is picked; otherwise all users for the date are shown.
         If cmbuser.SelectedItem Is Nothing = False Then
