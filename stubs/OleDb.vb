@@ -140,6 +140,8 @@ Namespace Global.System.Data.OleDb
             Dim n As Integer = 0
             Dim parts As String() = Regex.Split(OleDbConnection.Translate(sql), "('(?:[^']|'')*')")
             For i As Integer = 0 To parts.Length - 1 Step 2
+                ' Jet has no -- comment: "moneys--5" (a negative amount taken away) adds 5.
+                parts(i) = parts(i).Replace("--", "- -")
                 parts(i) = Regex.Replace(parts(i), "\?|@\w+", Function(m As Match)
                                                                  Dim v As Object = parameters(n).Value
                                                                  n += 1
