@@ -1,0 +1,159 @@
+Imports System.Reflection
+
+' Jobs 2, 8, 10, 13, 26 and 27: what the main window does itself, through its menus and figures.
+Public Class MainFormJobsTests
+    Inherits DbTest
+    Implements IDisposable
+
+    Private Const RunPath As String = "software\\microsoft\\windows\\currentversion\\run"
+    Private Const RunName As String = "家庭财务小管家"
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+    End Sub
+
+    ' Raises a control's event as the user's mouse or key would (OnDoubleClick, OnKeyDown).
+    Private Shared Sub Raise(ByVal ctl As Control, ByVal name As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {e})
+    End Sub
+
+    ' Runs look on the dialog of type T that the next ShowDialog opens, then closes it.
+    Private Shared Sub OnDialog(Of T As Form)(ByVal look As Action(Of T))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim d As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                                If d Is Nothing Then Return
+                                tm.Stop()
+                                look(d)
+                                d.Close()
+                            End Sub
+        tm.Start()
+    End Sub
+
+    Private Shared Function OpenMain() As MainForm
+        Return Open(CType(MainForm.Instanse, MainForm))
+    End Function
+
+    <Fact>
+    Public Sub CashIsEditedOnTheMainWindow()
+        Dim frm As MainForm = OpenMain()
+        Raise(frm.cash, "OnDoubleClick", EventArgs.Empty)
+        Assert.True(frm.txtcash.Visible)
+        Assert.Equal("0", frm.txtcash.Text)
+        frm.txtcash.Text = "99"
+        Raise(frm.txtcash, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.False(frm.txtcash.Visible)
+        Assert.Equal(0D, Scalar("select moneys from cashcharge"))
+
+        Raise(frm.cash, "OnDoubleClick", EventArgs.Empty)
+        frm.txtcash.Text = "250.5"
+        Raise(frm.txtcash, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.False(frm.txtcash.Visible)
+        Assert.Equal(250.5D, Scalar("select moneys from cashcharge"))
+        Assert.Equal("250.5", frm.cash.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AutoStartIsKeptForTheNextStart()
+        Dim reg As New Registry_Operator
+        Try
+            Dim frm As MainForm = OpenMain()
+            Assert.False(frm.MenuAutoStart.Checked)
+            frm.MenuAutoStart.PerformClick()
+            Assert.Equal(Application.ExecutablePath, reg.Read(Registry_Operator.KeyType.LocalMachine, RunPath, RunName))
+            frm.Dispose()
+            frm = OpenMain()
+            Assert.True(frm.MenuAutoStart.Checked)
+            frm.MenuAutoStart.PerformClick()
+            Assert.Equal("", reg.Read(Registry_Operator.KeyType.LocalMachine, RunPath, RunName))
+        Finally
+            reg.DeleteValue(Registry_Operator.KeyType.LocalMachine, RunPath, RunName)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResetKeepsOnlyUsersAndCategories()
+        Dim frm As MainForm = OpenMain()
+        Dim tables As String() = {"bankinfo", "bankinout_log", "fundinfo", "fundlog", "inout_log", "inoutcharge", "plan_month", "plandetails", "planmain", "BankChange", "lend", "QingZhang", "ShortDeal", "ShortPay", "Prompt"}
+        For Each t As String In tables
+            Exec("insert into " & t & " default values")
+        Next
+        Exec("update cashcharge set moneys=80")
+        Exec("insert into inout_item (bh,names) values('0101','工资')")
+
+        Start.CuserRight = 0
+        frm.MenuReset.PerformClick()
+        Assert.Empty(Messages)
+        Start.CuserRight = 1
+        Answer(DialogResult.No)
+        frm.MenuReset.PerformClick()
+        Assert.Equal(1L, Scalar("select count(*) from lend"))
+        Answer(DialogResult.Yes)
+        frm.MenuReset.PerformClick()
+
+        For Each t As String In tables.Concat({"syslog"})
+            Assert.True(0L = Scalar("select count(*) from " & t), t)
+        Next
+        Assert.Equal(0D, Scalar("select moneys from cashcharge"))
+        Assert.Equal(1L, Scalar("select count(*) from users"))
+        Assert.Equal(1L, Scalar("select count(*) from inout_item"))
+        Assert.True(MainForm.ISchange)
+    End Sub
+
+    <Fact>
+    Public Sub CloseAsksAndLogsTheLogout()
+        Dim frm As MainForm = OpenMain()
+        Answer(DialogResult.No)
+        frm.Close()
+        Assert.False(frm.IsDisposed)
+        Assert.Equal("您真的要退出吗？", Messages.Single)
+        Answer(DialogResult.Yes)
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal({"登录家庭财务小管家", "退出家庭财务小管家"}, Query("select texts from syslog").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+
+        ' 关闭系统 closes without asking.
+        frm = OpenMain()
+        frm.MenuClose.PerformClick()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(2, Messages.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClearingSavesTodayAndListsThreeMonths()
+        Exec("update cashcharge set moneys=120")
+        Exec("insert into bankinfo (account,charge) values('a',300),('b',50.5)")
+        Exec("insert into qingzhang values(?,1,2),(?,3,4)", Format(Today.AddMonths(-3).AddDays(-1), "yyyy-MM-dd"), Format(Today.AddMonths(-3).AddDays(1), "yyyy-MM-dd"))
+        Dim frm As MainForm = OpenMain()
+        Answer(DialogResult.Yes)
+        frm.Mqingok.PerformClick()
+        Answer(DialogResult.Yes)
+        frm.Mqingok.PerformClick()
+        Dim rows As DataTable = Query("select cashs,banks from qingzhang where dates=?", Format(Today, "yyyy-MM-dd"))
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal({"120", "350.5"}, {rows.Rows(0)(0).ToString, rows.Rows(0)(1).ToString})
+
+        Dim listed As String()() = Nothing
+        OnDialog(Of Frm_QingZhang)(Sub(d) listed = d.lvw1.Items.Cast(Of ListViewItem).Select(Function(i) {i.Text, i.SubItems(1).Text, i.SubItems(2).Text}).ToArray)
+        frm.Mqing.PerformClick()
+        Assert.Equal({Format(Today, "yyyy-MM-dd"), "120", "350.5"}, listed(0))
+        Assert.Equal({Format(Today.AddMonths(-3).AddDays(1), "yyyy-MM-dd"), "3", "4"}, listed(1))
+        Assert.Equal(2, listed.Length)
+    End Sub
+
+    <Fact>
+    Public Sub HelpPageAndAboutBox()
+        Dim frm As MainForm = OpenMain()
+        Dim title As String = Nothing
+        OnDialog(Of FrmAbout)(Sub(d) title = d.lblname.Text)
+        frm.MenuItem18.PerformClick()
+        Assert.Equal("家庭财务小管家  V2.7", title)
+
+        ' The build puts the help page beside the program; the test host's own folder has none.
+        Assert.Contains("使用说明", IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Help.htm")))
+        frm.Menuexplan.PerformClick()
+        Assert.Equal("幫助文件不存在！", Messages.Single)
+    End Sub
+End Class
