@@ -125,14 +125,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub MenuClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuClose.Click
-        ' CanClose set to True skips the confirmation and the logout log entry in
-        ' MainForm_Closing.
-        Me.CanClose = True
         Me.Close()
     End Sub
 
     Private Sub MainForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        ' Any close not started from the menu asks first. The logout is logged only when the user
+        ' Any close asks first. The logout is logged only when the user
         ' confirms.
         If CanClose = False Then
             If MsgBox("您真的要退出吗？", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then

@@ -114,11 +114,13 @@ Public Class MainFormJobsTests
         Assert.True(frm.IsDisposed)
         Assert.Equal({"登录家庭财务小管家", "退出家庭财务小管家"}, Query("select texts from syslog").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
 
-        ' 关闭系统 closes without asking.
+        ' 关闭系统 asks and logs the same way.
         frm = OpenMain()
+        Answer(DialogResult.Yes)
         frm.MenuClose.PerformClick()
         Assert.True(frm.IsDisposed)
-        Assert.Equal(2, Messages.Count)
+        Assert.Equal(3, Messages.Count)
+        Assert.Equal(2L, Scalar("select count(*) from syslog where texts='退出家庭财务小管家'"))
     End Sub
 
     <Fact>
