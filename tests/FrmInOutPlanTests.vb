@@ -3,24 +3,12 @@
 Public Class FrmInOutPlanTests
     Inherits DbTest
 
-    ' Runs fill on the details dialog that the next 新方案 / 修改 opens with ShowDialog.
-    Private Shared Sub OnDialog(ByVal fill As Action(Of FrmInOutPlan_Details))
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.OfType(Of FrmInOutPlan_Details).FirstOrDefault(Function(f) f.Visible)
-                               If d Is Nothing Then Return
-                               t.Stop()
-                               fill(d)
-                           End Sub
-        t.Start()
-    End Sub
-
     <Fact>
     Public Sub DefaultPlanIsComparedWithTheMonthsSpending()
         Exec("insert into inout_item values('Z01','吃饭','admin','支出',''),('Z02','交通','admin','支出',''),('S01','工资','admin','收入','')")
         Exec("insert into inoutcharge values(?,200,'吃饭','支出')", CInt(Format(Today, "yyyyMM")))
         Dim frm As FrmInOutPlan = Open(New FrmInOutPlan("out"))
-        OnDialog(Sub(d)
+        OnDialog(Of FrmInOutPlan_Details)(Sub(d)
                      d.txtname.Text = "日常"
                      d.txtmemo.Text = "每月"
                      d.dgv1.Rows(0).Cells(2).Value = "500"
@@ -28,7 +16,7 @@ Public Class FrmInOutPlanTests
                      d.cmdok.PerformClick()
                  End Sub)
         frm.AddPlan()
-        OnDialog(Sub(d)
+        OnDialog(Of FrmInOutPlan_Details)(Sub(d)
                      d.txtname.Text = "节省"
                      d.cmdok.PerformClick()
                  End Sub)
@@ -40,7 +28,7 @@ Public Class FrmInOutPlanTests
         frm.MenuDefault.PerformClick()
         Assert.Contains("当前默认预算方案是： OP01", frm.sta1.Panels(0).Text)
         Dim shown As String() = Nothing
-        OnDialog(Sub(d)
+        OnDialog(Of FrmInOutPlan_Details)(Sub(d)
                      shown = {d.txtname.Text, d.txtmemo.Text, d.dgv1.Rows(0).Cells(2).Value.ToString, d.lbltotal.Text}
                      d.cmdok.PerformClick()
                  End Sub)

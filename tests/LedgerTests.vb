@@ -2,7 +2,6 @@
 ' and the statistics, each through its own form as the main window opens it.
 Public Class LedgerTests
     Inherits DbTest
-    Implements IDisposable
 
     Private Shared ReadOnly ThisMonth As String = Format(Today, "yyyy-MM")
     Private Shared ReadOnly Key As Long = CLng(Format(Today, "yyyyMM"))
@@ -10,12 +9,6 @@ Public Class LedgerTests
     Public Sub New()
         Exec("insert into inout_item (bh,names,belongtype) values('0101','工资','收入'),('0102','奖金','收入'),('0201','餐饮','支出'),('0202','交通','支出')")
         Exec("insert into bankinfo (bankname,account,charge) values('工行','6222',1000)")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            f.Dispose()
-        Next
     End Sub
 
     Private Shared Function Cash() As Decimal

@@ -3,33 +3,13 @@ Imports System.Reflection
 ' Jobs 2, 8, 10, 13, 26 and 27: what the main window does itself, through its menus and figures.
 Public Class MainFormJobsTests
     Inherits DbTest
-    Implements IDisposable
 
     Private Const RunPath As String = "software\\microsoft\\windows\\currentversion\\run"
     Private Const RunName As String = "家庭财务小管家"
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            f.Dispose()
-        Next
-    End Sub
-
     ' Raises a control's event as the user's mouse or key would (OnDoubleClick, OnKeyDown).
     Private Shared Sub Raise(ByVal ctl As Control, ByVal name As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {e})
-    End Sub
-
-    ' Runs look on the dialog of type T that the next ShowDialog opens, then closes it.
-    Private Shared Sub OnDialog(Of T As Form)(ByVal look As Action(Of T))
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                Dim d As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                If d Is Nothing Then Return
-                                tm.Stop()
-                                look(d)
-                                d.Close()
-                            End Sub
-        tm.Start()
     End Sub
 
     Private Shared Function OpenMain() As MainForm

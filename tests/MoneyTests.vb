@@ -1,15 +1,6 @@
 ' Jobs 19-23: bank deposits and withdrawals, transfers, security trades, profit and loss, loans.
 Public Class MoneyTests
     Inherits DbTest
-    Implements IDisposable
-
-    Private Shared ReadOnly Dialogs As New List(Of Form)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Dialogs.ForEach(Sub(f) f.Dispose())
-        Dialogs.Clear()
-    End Sub
-
     Private Shared Function Cash() As Decimal
         Return CDec(Scalar("select moneys from cashcharge"))
     End Function
@@ -17,23 +8,6 @@ Public Class MoneyTests
     Private Shared Function Charge(ByVal account As String) As Decimal
         Return CDec(Scalar("select charge from bankinfo where account=?", account))
     End Function
-
-    ' Acts on the dialog of type T as soon as it shows (the program opens it with ShowDialog).
-    Private Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 50}
-        AddHandler tm.Tick, Sub()
-                                Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                If f Is Nothing Then Return
-                                tm.Dispose()
-                                Dialogs.Add(f)
-                                Try
-                                    act(f)
-                                Finally
-                                    If Not f.IsDisposed Then f.Close()
-                                End Try
-                            End Sub
-        tm.Start()
-    End Sub
 
     Private Shared Sub ClickTool(ByVal tb As ToolBar, ByVal text As String)
         Dim btn As ToolBarButton = tb.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = text)
@@ -101,7 +75,7 @@ Public Class MoneyTests
     <Fact>
     Public Sub BorrowingAddsCashAndListsTheLoan()
         Using frm = Open(New FrmLend())
-            WhenShown(Of FrmLendDetails)(Sub(d)
+            OnDialog(Of FrmLendDetails)(Sub(d)
                                              d.txtoutman.Text = "张三"
                                              d.txtmoney.Text = "500"
                                              d.cmdok.PerformClick()
@@ -176,7 +150,7 @@ Public Class MoneyTests
     <Fact>
     Public Sub LoansRepaySettleHistoryAndDelete()
         Using frm = Open(New FrmLend())
-            WhenShown(Of FrmLendDetails)(Sub(d)
+            OnDialog(Of FrmLendDetails)(Sub(d)
                                              d.txtoutman.Text = "李四"
                                              d.txtmoney.Text = "300"
                                              d.cmdok.PerformClick()
@@ -187,7 +161,7 @@ Public Class MoneyTests
             DeleteFirst(frm.lvw1, frm.MenuClean)
             Assert.Equal(0L, Scalar("select status from lend"))
 
-            WhenShown(Of FrmLendDetails)(Sub(d)
+            OnDialog(Of FrmLendDetails)(Sub(d)
                                              d.txtpaiedmoney.Text = "300"
                                              d.cmdok.PerformClick()
                                          End Sub)
@@ -231,7 +205,7 @@ Public Class MoneyTests
             frm.cmdok.PerformClick()
         End Using
         Using frm = Open(New FrmLend())
-            WhenShown(Of FrmLendDetails)(Sub(d)
+            OnDialog(Of FrmLendDetails)(Sub(d)
                                              d.txtmoney.Text = "5"
                                              d.cmdok.PerformClick()
                                          End Sub)

@@ -4,29 +4,6 @@ Imports Mono.Data.Sqlite
 Public Class SystemJobsTests
     Inherits DbTest
 
-    ' Runs show, which opens a T as a modal dialog, and lets drive work that dialog from inside its
-    ' loop; the dialog is closed after drive if drive left it open.
-    Private Shared Sub WithDialog(Of T As Form)(ByVal show As Action, ByVal drive As Action(Of T))
-        Dim tim As New Timer With {.Interval = 50}
-        Dim failure As Exception = Nothing
-        AddHandler tim.Tick, Sub()
-                                 Dim dlg As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                                 If dlg Is Nothing Then Exit Sub
-                                 tim.Stop()
-                                 Try
-                                     drive(dlg)
-                                 Catch ex As Exception
-                                     failure = ex
-                                 End Try
-                                 If dlg.Visible Then dlg.Close()
-                             End Sub
-        StartPresser()
-        tim.Start()
-        show()
-        tim.Dispose()
-        If failure IsNot Nothing Then Throw failure
-    End Sub
-
     <Fact>
     Public Sub SysLogShowsTodayByDateAndUser()
         Dim day As Func(Of Integer, String) = Function(n) Format(Today.AddDays(n), "yyyy-MM-dd")
@@ -47,7 +24,7 @@ Public Class SystemJobsTests
     Public Sub RemindersAreAddedDoneAndDeleted()
         Exec("insert into prompt (date1,contents,yorn) values('2030-01-02','later',0)")
         Using frm = Open(New Frm_Prompt)
-            WithDialog(Of Frm_Prompt_add)(AddressOf frm.madd.PerformClick,
+            OnDialog(Of Frm_Prompt_add)(
                 Sub(dlg)
                     dlg.cmdok.PerformClick()
                     Assert.True(dlg.Visible)
@@ -55,6 +32,7 @@ Public Class SystemJobsTests
                     dlg.txtcontent.Text = "交房租"
                     dlg.cmdok.PerformClick()
                 End Sub)
+            frm.madd.PerformClick()
             Assert.Equal({"2030-01-01", "2030-01-02"}, frm.lvw1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
             Assert.Equal(1L, Scalar("select count(*) from prompt where contents='交房租' and yorn=0"))
 
@@ -76,7 +54,7 @@ Public Class SystemJobsTests
         If IO.Directory.Exists(bakdir) Then IO.Directory.Delete(bakdir, True)
         Try
             Dim frm As New FrmRe_Backup()
-            WithDialog(Of FrmRe_Backup)(AddressOf frm.ShowDialog,
+            OnDialog(Of FrmRe_Backup)(
                 Sub(dlg)
                     Answer(DialogResult.Yes, DialogResult.OK, DialogResult.OK, DialogResult.Yes)
                     dlg.cmdbackup.PerformClick()
@@ -86,6 +64,7 @@ Public Class SystemJobsTests
                     dlg.lvw1.Items(0).Selected = True
                     dlg.MenuRestore.PerformClick()
                 End Sub)
+            frm.ShowDialog()
             frm.Dispose()
             Assert.Equal({"您确定要备份吗？", "备份完成！", "备份最低间隔时间为一分钟，请稍后再试！", "您真的要将数据文件还原到当前选择的状态吗？", "还原成功！"}, Messages)
             Assert.Equal(0L, Scalar("select count(*) from users where username='later'"))

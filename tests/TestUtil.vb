@@ -5,10 +5,16 @@ Imports Mono.Data.Sqlite
 ' Each test starts on a fresh account.mdb made from account.sql, and answers the MsgBox
 ' dialogs its job shows.
 Public MustInherit Class DbTest
+    Implements IDisposable
     Protected Shared ReadOnly DbPath As String = IO.Path.Combine(Application.StartupPath, "account.mdb")
     Public Shared Messages As New List(Of String)
     Private Shared Answers As New Queue(Of DialogResult)
     Private Shared WithEvents Presser As Timer
+
+    Shared Sub New()
+        ' A failure inside a dialog's message loop reaches the test instead of an error window.
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException)
+    End Sub
 
     Protected Sub New()
         ' The tables are dropped, not the file, since forms of earlier tests may hold it open.
@@ -76,6 +82,27 @@ Public MustInherit Class DbTest
         Application.DoEvents()
         Return frm
     End Function
+
+    ' Runs act on the dialog of type T as soon as the program shows it (ShowDialog), then closes
+    ' it if act left it open.
+    Protected Shared Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                If f Is Nothing Then Return
+                                tm.Dispose()
+                                act(f)
+                                If f.Visible Then f.Close()
+                            End Sub
+        StartPresser()
+        tm.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+    End Sub
 
     Protected Shared Sub StartPresser()
         If Presser Is Nothing Then
