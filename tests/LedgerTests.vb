@@ -11,10 +11,6 @@ Public Class LedgerTests
         Exec("insert into bankinfo (bankname,account,charge) values('工行','6222',1000)")
     End Sub
 
-    Private Shared Function Cash() As Decimal
-        Return Scalar("select moneys from cashcharge")
-    End Function
-
     Private Shared Function Bank() As Decimal
         Return Scalar("select charge from bankinfo")
     End Function

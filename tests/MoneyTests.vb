@@ -1,10 +1,6 @@
 ' Jobs 19-23: bank deposits and withdrawals, transfers, security trades, profit and loss, loans.
 Public Class MoneyTests
     Inherits DbTest
-    Private Shared Function Cash() As Decimal
-        Return CDec(Scalar("select moneys from cashcharge"))
-    End Function
-
     Private Shared Function Charge(ByVal account As String) As Decimal
         Return CDec(Scalar("select charge from bankinfo where account=?", account))
     End Function

@@ -70,6 +70,11 @@ Public MustInherit Class DbTest
         Query(sql, values)
     End Sub
 
+    ' Cash on hand.
+    Protected Shared Function Cash() As Decimal
+        Return CDec(Scalar("select moneys from cashcharge"))
+    End Function
+
     ' A class of the Jet stand-in compiled into the program (the framework has its own of that name).
     Protected Shared Function NewOleDb(ByVal name As String, ParamArray args As Object()) As Object
         Return Activator.CreateInstance(GetType(DB_Access).Assembly.GetType("System.Data.OleDb." & name), args)
