@@ -325,11 +325,13 @@ Partial Public Class MainForm
                     Getin(Me.inmonth.SelectedItem, dttmp.Rows(0)("number"))
                 Else
                     Dim dttem As DataTable
-                    ' Otherwise the default income plan is used. If there is none, ShowIn still
-                    ' runs without a plan loaded.
+                    ' Otherwise the default income plan is used. If there is none, the month's
+                    ' items and actuals are loaded with no plan.
                     dttem = mdb.RunSelect("select * From planmain where defaultplan=1 and plantype='in'", "dttmp")
                     If dttem.Rows.Count > 0 Then
                         Getin(Me.inmonth.SelectedItem, dttem.Rows(0)("bh"))
+                    Else
+                        Getin(Me.inmonth.SelectedItem, "")
                     End If
                 End If
                 ShowIn()
@@ -355,6 +357,7 @@ Partial Public Class MainForm
                     If dttem.Rows.Count > 0 Then
                         GetOut(outmonth.SelectedItem, dttem.Rows(0)("bh"))
                     Else
+                        GetOut(outmonth.SelectedItem, "")
                     End If
                 End If
                 ShowOut()

@@ -55,13 +55,17 @@ Public Class MainFormJobsTests
 
     <Fact>
     Public Sub ResetKeepsOnlyUsersAndCategories()
+        Exec("insert into inout_item (bh,names,belongtype) values('0101','工资','收入'),('0201','餐饮','支出')")
+        Exec("insert into planmain (bh,plantype,defaultplan) values('P1','in',1),('P2','out',1)")
+        Exec("insert into plandetails (bh,itembh,planmoney) values('P1','0101',5000),('P2','0201',800)")
+        Exec("insert into inoutcharge values(?,4800,'工资','收入'),(?,650,'餐饮','支出')", CInt(Format(Today, "yyyyMM")), CInt(Format(Today, "yyyyMM")))
         Dim frm As MainForm = OpenMain()
+        Assert.Equal({"工资:", "5000", "4800", "餐饮:", "800", "650"}, {frm.inname1.Text, frm.inplan1.Text, frm.inreal1.Text, frm.outname1.Text, frm.outplan1.Text, frm.outreal1.Text})
         Dim tables As String() = {"bankinfo", "bankinout_log", "fundinfo", "fundlog", "inout_log", "inoutcharge", "plan_month", "plandetails", "planmain", "BankChange", "lend", "QingZhang", "ShortDeal", "ShortPay", "Prompt"}
         For Each t As String In tables
             Exec("insert into " & t & " default values")
         Next
         Exec("update cashcharge set moneys=80")
-        Exec("insert into inout_item (bh,names) values('0101','工资')")
 
         Start.CuserRight = 0
         frm.MenuReset.PerformClick()
@@ -78,8 +82,11 @@ Public Class MainFormJobsTests
         Next
         Assert.Equal(0D, Scalar("select moneys from cashcharge"))
         Assert.Equal(1L, Scalar("select count(*) from users"))
-        Assert.Equal(1L, Scalar("select count(*) from inout_item"))
+        Assert.Equal(2L, Scalar("select count(*) from inout_item"))
         Assert.True(MainForm.ISchange)
+        ' The refresh shows the kept categories with nothing planned and nothing recorded.
+        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Tim1, {EventArgs.Empty})
+        Assert.Equal({"工资:", "0", "0", "餐饮:", "0", "0"}, {frm.inname1.Text, frm.inplan1.Text, frm.inreal1.Text, frm.outname1.Text, frm.outplan1.Text, frm.outreal1.Text})
     End Sub
 
     <Fact>
