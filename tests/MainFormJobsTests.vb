@@ -144,5 +144,30 @@ Public Class MainFormJobsTests
         Assert.Contains("使用说明", IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Help.htm")))
         frm.Menuexplan.PerformClick()
         Assert.Equal("幫助文件不存在！", Messages.Single)
+
+        ' With the page beside the program, its path goes to the desktop's opener: here a recording
+        ' xdg-open first on PATH.
+        Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), "syvovik-opener")
+        Dim opened As String = IO.Path.Combine(bin, "opened")
+        Dim page As String = IO.Path.Combine(Application.StartupPath, "Help.htm")
+        Dim path As String = Environment.GetEnvironmentVariable("PATH")
+        IO.Directory.CreateDirectory(bin)
+        IO.File.Delete(opened)
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & ".tmp && mv " & opened & ".tmp " & opened & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & IO.Path.Combine(bin, "xdg-open")).WaitForExit()
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Help.htm"), page, True)
+        Try
+            Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
+            frm.Menuexplan.PerformClick()
+            For i As Integer = 1 To 50
+                If IO.File.Exists(opened) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal(page, IO.File.ReadAllText(opened).Trim)
+            Assert.Single(Messages)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+            IO.File.Delete(page)
+        End Try
     End Sub
 End Class
