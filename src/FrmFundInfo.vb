@@ -204,8 +204,8 @@ Public Class FrmFundInfo
         End If
     End Sub
 
-    Private Sub lvw1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvw1.Click
-        If pan1.Visible Then pan1.Visible = False
+    Private Sub lvw1_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvw1.MouseClick
+        If pan1.Visible AndAlso e.Button = MouseButtons.Left Then pan1.Visible = False
     End Sub
 
     Private Sub txtdwjz_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtdwjz.KeyDown

@@ -7,6 +7,12 @@ Public Class BasicDataTests
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyEventArgs(key)})
     End Sub
 
+    ' Clicks a list as Mono reports a click, with either button: Click, then MouseClick.
+    Private Shared Sub ClickList(ByVal lvw As ListView, ByVal button As MouseButtons)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
+        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {New MouseEventArgs(button, 1, 5, 5, 0)})
+    End Sub
+
     <Fact>
     Public Sub CategoriesAreNumberedSavedModifiedAndDeleted()
         Using frm = Open(New FrmInOutItems)
@@ -98,6 +104,12 @@ Public Class BasicDataTests
             Assert.True(frm.txtdm.Enabled)
 
             frm.lvw1.Items(0).Selected = True
+            frm.MenuFen.PerformClick()
+            ' The right click that opened the menu reaches the list after 修改份额 under Mono.
+            ClickList(frm.lvw1, MouseButtons.Right)
+            Assert.True(frm.pan1.Visible)
+            ClickList(frm.lvw1, MouseButtons.Left)
+            Assert.False(frm.pan1.Visible)
             frm.MenuFen.PerformClick()
             Press(frm.txtfen, Keys.Enter)
             frm.txtfen.Text = "300"
