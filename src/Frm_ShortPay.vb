@@ -294,11 +294,11 @@ Public Class Frm_ShortPay
         If Me.lvw1.SelectedItems.Count > 0 Then
             If Opentype = "in" Then
                 frmin = New Frm_ShortPay("dealin", DT30.Rows(Me.lvw1.SelectedItems.Item(0).Index))
-                frmin.Show() : Me.Close()
+                frmin.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
 
             ElseIf Opentype = "out" Then
                 frmout = New Frm_ShortPay("dealout", DT30.Rows(Me.lvw1.SelectedItems.Item(0).Index))
-                frmout.Show() : Me.Close()
+                frmout.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
         End If
     End Sub
@@ -314,7 +314,7 @@ Public Class Frm_ShortPay
                 ChangeBz = MsgBox("预收与支出刚好相等,是否结清该笔预收帐?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
                 If ChangeBz = DialogResult.Yes Then
                     mdb.RunInsertOrDelete("update shortpay set status=1 where autoid=" & drdeal("autoid"))
-                    Me.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             ElseIf Itotal > drdeal("moneys") Then
                 ChangeBz = MsgBox("支出多于预收,是否记为支出帐并结清该笔预收帐?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
@@ -324,7 +324,7 @@ Public Class Frm_ShortPay
                     ' 0.125 * 100 = 12.5 becomes 12, giving 0.12.
                     frmout.txtmoney.Text = CInt((Itotal - drdeal("moneys")) * 100) / 100
                     frmout.txtmoney.Tag = CInt((Itotal - drdeal("moneys")) * 100) / 100
-                    frmout.Show() : Me.Close()
+                    frmout.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             ElseIf Itotal < drdeal("moneys") Then
                 ChangeBz = MsgBox("支出少于预收,是否记为收入帐并结清访笔预收帐?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
@@ -332,7 +332,7 @@ Public Class Frm_ShortPay
                     frmin = New FrmInOutLog("in", drdeal)
                     frmin.txtmoney.Text = CInt((drdeal("moneys") - Itotal) * 100) / 100
                     frmin.txtmoney.Tag = CInt((drdeal("moneys") - Itotal) * 100) / 100
-                    frmin.Show() : Me.Close()
+                    frmin.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
         ElseIf Opentype = "dealout" Then
@@ -340,7 +340,7 @@ Public Class Frm_ShortPay
                 ChangeBz = MsgBox("预付与收入刚好相等,是否结清该笔预收帐?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
                 If ChangeBz = DialogResult.Yes Then
                     mdb.RunInsertOrDelete("update shortpay set status=1 where autoid=" & drdeal("autoid"))
-                    Me.Close()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             ElseIf Itotal < drdeal("moneys") Then
                 ChangeBz = MsgBox("收入小于预付,是否记为支出帐并结清该笔预收帐?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
@@ -348,7 +348,7 @@ Public Class Frm_ShortPay
                     frmout = New FrmInOutLog("out", drdeal)
                     frmout.txtmoney.Text = CInt((drdeal("moneys") - Itotal) * 100) / 100
                     frmout.txtmoney.Tag = CInt((drdeal("moneys") - Itotal) * 100) / 100
-                    frmout.Show() : Me.Close()
+                    frmout.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             ElseIf Itotal > drdeal("moneys") Then
                 ChangeBz = MsgBox("收入大于预付,是否记为收入帐并结清访笔预付帐?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
@@ -356,7 +356,7 @@ Public Class Frm_ShortPay
                     frmin = New FrmInOutLog("in", drdeal)
                     frmin.txtmoney.Text = CInt((Itotal - drdeal("moneys")) * 100) / 100
                     frmin.txtmoney.Tag = CInt((Itotal - drdeal("moneys")) * 100) / 100
-                    frmin.Show() : Me.Close()
+                    frmin.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                 End If
             End If
         End If
@@ -377,7 +377,7 @@ Public Class Frm_ShortPay
             ChangeBz = MsgBox("您真的要强行清掉该笔帐款吗?", MsgBoxStyle.YesNo + MsgBoxStyle.Question)
             If ChangeBz = DialogResult.Yes Then
                 mdb.RunInsertOrDelete("update shortpay set status=1 where autoid=" & autoid)
-                Me.Close()
+                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
         End If
     End Sub
