@@ -4,13 +4,13 @@ Public Class BasicDataTests
 
     ' Presses a key in a box as the user does, so its KeyDown handler runs.
     Private Shared Sub Press(ByVal box As Control, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyEventArgs(key)})
+        Raise(box, "OnKeyDown", New KeyEventArgs(key))
     End Sub
 
     ' Clicks a list as Mono reports a click, with either button: Click, then MouseClick.
     Private Shared Sub ClickList(ByVal lvw As ListView, ByVal button As MouseButtons)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
-        GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {New MouseEventArgs(button, 1, 5, 5, 0)})
+        Raise(lvw, "OnClick", EventArgs.Empty)
+        Raise(lvw, "OnMouseClick", New MouseEventArgs(button, 1, 5, 5, 0))
     End Sub
 
     <Fact>

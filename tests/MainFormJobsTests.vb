@@ -1,16 +1,9 @@
-Imports System.Reflection
-
 ' Jobs 2, 8, 10, 13, 26 and 27: what the main window does itself, through its menus and figures.
 Public Class MainFormJobsTests
     Inherits DbTest
 
     Private Const RunPath As String = "software\\microsoft\\windows\\currentversion\\run"
     Private Const RunName As String = "家庭财务小管家"
-
-    ' Raises a control's event as the user's mouse or key would (OnDoubleClick, OnKeyDown).
-    Private Shared Sub Raise(ByVal ctl As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, {e})
-    End Sub
 
     Private Shared Function OpenMain() As MainForm
         Return Open(CType(MainForm.Instanse, MainForm))
@@ -85,7 +78,7 @@ Public Class MainFormJobsTests
         Assert.Equal(2L, Scalar("select count(*) from inout_item"))
         Assert.True(MainForm.ISchange)
         ' The refresh shows the kept categories with nothing planned and nothing recorded.
-        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.Tim1, {EventArgs.Empty})
+        Raise(frm.Tim1, "OnTick", EventArgs.Empty)
         Assert.Equal({"工资:", "0", "0", "餐饮:", "0", "0"}, {frm.inname1.Text, frm.inplan1.Text, frm.inreal1.Text, frm.outname1.Text, frm.outplan1.Text, frm.outreal1.Text})
     End Sub
 

@@ -7,8 +7,7 @@ Public Class MoneyTests
 
     Private Shared Sub ClickTool(ByVal tb As ToolBar, ByVal text As String)
         Dim btn As ToolBarButton = tb.Buttons.Cast(Of ToolBarButton).First(Function(b) b.Text = text)
-        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-            .Invoke(tb, {New ToolBarButtonClickEventArgs(btn)})
+        Raise(tb, "OnButtonClick", New ToolBarButtonClickEventArgs(btn))
     End Sub
 
     Private Shared Sub DeleteFirst(ByVal lvw As ListView, ByVal menu As MenuItem)

@@ -70,6 +70,12 @@ Public MustInherit Class DbTest
         Query(sql, values)
     End Sub
 
+    ' Raises an event of a control or component as the user's mouse or keys, or a timer, would:
+    ' its protected On method (OnDoubleClick, OnKeyDown, OnTick) runs the handlers.
+    Protected Shared Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
+        target.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
     ' Cash on hand.
     Protected Shared Function Cash() As Decimal
         Return CDec(Scalar("select moneys from cashcharge"))
