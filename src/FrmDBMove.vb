@@ -38,10 +38,10 @@ Public Class FrmDBMove
     ''' <summary>
     ''' Gives a numeric value as a SQL literal in invariant culture, so the decimal point is always
     ''' "." whatever the user's locale. For example, 1234.5 stays "1234.5" even where the local
-    ''' format would write "1234,5". Nothing and DBNull give an empty string.
+    ''' format would write "1234,5". Nothing and DBNull give "0", as SqlText gives them "".
     ''' </summary>
     Private Function SqlNumber(ByVal value As Object) As String
-        If value Is Nothing OrElse IsDBNull(value) Then Return ""
+        If value Is Nothing OrElse IsDBNull(value) Then Return "0"
         ' Double and Single use the round-trip "R" format so no digits are lost. Every other type
         ' goes through Decimal.
         If TypeOf value Is Double OrElse TypeOf value Is Single Then
@@ -182,7 +182,7 @@ Public Class FrmDBMove
                             lst1.Items.Add("迁移银行资料...")
                             If dtd IsNot Nothing Then
                                 For Each drd In dtd.Rows
-                                    mdbnew.RunInsertOrDelete("insert into bankinfo values('" & SqlText(drd("bankname")) & "','" & SqlText(drd("account")) & "','" & SqlText(drd("startname")) & "','" & SqlText(drd("charge")) & "','" & SqlText(drd("memo")) & "','" & SqlText(drd("users")) & "')")
+                                    mdbnew.RunInsertOrDelete("insert into bankinfo values('" & SqlText(drd("bankname")) & "','" & SqlText(drd("account")) & "','" & SqlText(drd("startname")) & "'," & SqlNumber(drd("charge")) & ",'" & SqlText(drd("memo")) & "','" & SqlText(drd("users")) & "')")
                                 Next
                             End If
                             lst1.Items.Add("迁移银行资料成功！")
@@ -310,9 +310,9 @@ Public Class FrmDBMove
                                 For Each drd In dtd.Rows
                                     ' Columns are read by position, so the old table's first ten
                                     ' columns must be in the same order as the current fundlog
-                                    ' columns. Positions 2 and 3 are written as numbers and the
+                                    ' columns. Positions 2 to 4 are written as numbers and the
                                     ' rest as text.
-                                    mdbnew.RunInsertOrDelete("insert into fundlog values('" & SqlText(drd(0)) & "','" & SqlText(drd(1)) & "'," & SqlNumber(drd(2)) & "," & SqlNumber(drd(3)) & ",'" & SqlText(drd(4)) & "','" & SqlText(drd(5)) & "','" & SqlText(drd(6)) & "','" & SqlText(drd(7)) & "','" & SqlText(drd(8)) & "','" & SqlText(drd(9)) & "')")
+                                    mdbnew.RunInsertOrDelete("insert into fundlog values('" & SqlText(drd(0)) & "','" & SqlText(drd(1)) & "'," & SqlNumber(drd(2)) & "," & SqlNumber(drd(3)) & "," & SqlNumber(drd(4)) & ",'" & SqlText(drd(5)) & "','" & SqlText(drd(6)) & "','" & SqlText(drd(7)) & "','" & SqlText(drd(8)) & "','" & SqlText(drd(9)) & "')")
                                 Next
                             End If
                             lst1.Items.Add("迁移证券交易记录成功！")

@@ -198,9 +198,17 @@ Public Class FrmFundInOut
                         mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & dr("zje") & " where account='" & dr("bz").ToString.Replace("'", "''") & "'")
                     End If
                 End If
-                ' fundlog rows are matched on six columns, so every row equal to this one in all
-                ' six is removed together.
-                mdb.RunInsertOrDelete("delete from fundlog where dm='" & dr("dm") & "' and mc='" & dr("mc").ToString.Replace("'", "''") & "' and dwjz=" & dr("dwjz") & " and zje=" & dr("zje") & " and rq='" & dr("rq") & "' and czy='" & dr("czy").ToString.Replace("'", "''") & "'")
+                ' fundlog has no key, so every row equal to this one in all ten columns is removed
+                ' together, and all but one of them are written back.
+                Dim removed As Integer = mdb.RunInsertOrDelete("delete from fundlog where dm='" & dr("dm") & "' and mc='" & dr("mc").ToString.Replace("'", "''") & "' and dwjz=" & dr("dwjz") & " and zje=" & dr("zje") & " and rq='" & dr("rq") & "' and czy='" & dr("czy").ToString.Replace("'", "''") & "' and fe=" & dr("fe") & " and czlx='" & dr("czlx") & "' and zffs='" & dr("zffs") & "' and bz='" & dr("bz").ToString.Replace("'", "''") & "'")
+                Dim comm As New OleDbCommand("insert into fundlog values(?,?,?,?,?,?,?,?,?,?)", mdb.OpenDataBase(), Nothing)
+                For Each value As Object In dr.ItemArray
+                    comm.Parameters.AddWithValue("@value", value)
+                Next
+                For i As Integer = 2 To removed
+                    comm.ExecuteNonQuery()
+                Next
+                mdb.CloseDataBase()
                 Getdate()
                 ShowText()
                 MainForm.ISchange = True

@@ -186,10 +186,10 @@ Public Class FrmFundInfo
                 MsgBox("请输入对应项的份额！", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            If MsgBox("您真的要将选中项的份额修改为: " & Val(txtfen.Text) & " 吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = _
+            If lvw1.SelectedItems.Count > 0 AndAlso MsgBox("您真的要将选中项的份额修改为: " & Val(txtfen.Text) & " 吗？", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = _
             MsgBoxResult.Yes Then
-                ' The shares update goes to the row selected in the list, so that row must still
-                ' be selected when Enter is pressed.
+                ' The shares update goes to the row selected in the list; with no row still
+                ' selected nothing is saved.
                 mdb.RunInsertOrDelete("update fundinfo set fe=" & Val(txtfen.Text) & " where dm='" & lvw1.SelectedItems(0).Text.Trim.Replace("'", "''") & "'")
             End If
             pan1.Visible = False

@@ -73,8 +73,8 @@ Public Class FrmInOutCount
                     lvw1.Items.Add(litem)
                     zmoney += rv!moneys
                 Next
-                ' "0.#" shows at most one decimal place, so 12.34 reads 12.3 and 12.0 reads 12.
-                sta1.Panels(0).Text = "共有记录数： " & DVmain.Count & " 条   小计金额： " & Format(zmoney, "0.#") & " 元"
+                ' "0.##" shows at most two decimal places, so 12.34 reads 12.34 and 12.0 reads 12.
+                sta1.Panels(0).Text = "共有记录数： " & DVmain.Count & " 条   小计金额： " & Format(zmoney, "0.##") & " 元"
             Else
                 sta1.Panels(0).Text = "没有任何记录！"
             End If
@@ -146,7 +146,7 @@ Public Class FrmInOutCount
         Else
             ' Filters on the node's Tag, which holds only the category name without the bh prefix
             ' shown in its text.
-            DVmain.RowFilter = "itemname='" & e.Node.Tag & "'"
+            DVmain.RowFilter = "itemname='" & CStr(e.Node.Tag).Replace("'", "''") & "'"
         End If
         ShowText()
     End Sub

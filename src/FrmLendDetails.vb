@@ -72,6 +72,11 @@ Public Class FrmLendDetails
             MsgBox("金额项不能为零！", vbExclamation)
             txtmoney.Focus()
             Return
+        ElseIf Opentype = "payback" AndAlso (Val(txtpaiedmoney.Text) <= 0 OrElse Val(txtpaiedmoney.Text) > Val(txtmoney.Text)) Then
+            ' A repayment is more than zero and at most the amount still owed.
+            MsgBox("还款金额必须大于零且不能超过未还金额！", vbExclamation)
+            txtpaiedmoney.Focus()
+            Return
         End If
 
         If txtmemo.Text.Trim.Length = 0 Then

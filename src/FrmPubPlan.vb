@@ -137,6 +137,8 @@ Public Class FrmPubPlan
 #Region "改变收支类型"
     Private Sub cmbtype_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbtype.SelectedIndexChanged
         ChangeType()
+        GetDatas()
+        ShowText()
     End Sub
 #End Region
 

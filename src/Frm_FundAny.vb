@@ -25,7 +25,7 @@ Public Class Frm_FundAny
             txtvalue.Text = DVfund(0)("dwjz")
             txttotalfen.Text = DVfund(0)("fe")
 
-            Dim Totalmoney As Integer = 0, profit As Integer = 0
+            Dim Totalmoney As Decimal = 0, profit As Integer = 0
 
             lvw1.Items.Clear()
             If DVfundlog.Count > 0 Then
@@ -50,8 +50,9 @@ Public Class Frm_FundAny
             ' Market value minus net input, floored by Int: 1.5 × 1000 − 1200 = 300.
             profit = Int((Val(txtvalue.Text) * Val(txttotalfen.Text) - Totalmoney))
             txtbenifit.Text = profit
-            ' The rate is relative to net input: 300 / 1200 shows 25.00%.
-            txtpercent.Text = Format(profit / Totalmoney, "0.00%")
+            ' The rate is relative to net input: 300 / 1200 shows 25.00%; with no net input it is
+            ' left blank.
+            txtpercent.Text = If(Totalmoney = 0, "", Format(profit / Totalmoney, "0.00%"))
         Catch ex As Exception
 
         End Try

@@ -151,7 +151,7 @@ Partial Public Class MainForm
           End If
 
           If Not DVinreal Is Nothing Then
-            DVinreal.RowFilter = "items='" & linrow("names") & "'"
+            DVinreal.RowFilter = "items='" & linrow("names").ToString.Replace("'", "''") & "'"
             If DVinreal.Count > 0 Then
               Inreal(i).Text = DVinreal.Item(0).Item("moneys")
             Else
@@ -174,7 +174,7 @@ Partial Public Class MainForm
         End If
 
         If Not DVinreal Is Nothing Then
-          DVinreal.RowFilter = "items='" & linrow("names") & "'"
+          DVinreal.RowFilter = "items='" & linrow("names").ToString.Replace("'", "''") & "'"
           If DVinreal.Count > 0 Then
             RealTotal = RealTotal + DVinreal.Item(0).Item("moneys")
           End If
@@ -220,7 +220,7 @@ Partial Public Class MainForm
           End If
 
           If Not DVoutreal Is Nothing Then
-            DVoutreal.RowFilter = "items='" & linrow("names") & "'"
+            DVoutreal.RowFilter = "items='" & linrow("names").ToString.Replace("'", "''") & "'"
             If DVoutreal.Count > 0 Then
               Outreal(i).Text = DVoutreal.Item(0).Item("moneys")
             Else
@@ -240,7 +240,7 @@ Partial Public Class MainForm
         End If
 
         If Not DVoutreal Is Nothing Then
-          DVoutreal.RowFilter = "items='" & linrow("names") & "'"
+          DVoutreal.RowFilter = "items='" & linrow("names").ToString.Replace("'", "''") & "'"
           If DVoutreal.Count > 0 Then
             RealTotal = RealTotal + DVoutreal.Item(0).Item("moneys")
           End If

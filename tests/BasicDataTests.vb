@@ -113,7 +113,14 @@ Public Class BasicDataTests
             frm.MenuFen.PerformClick()
             Press(frm.txtfen, Keys.Enter)
             frm.txtfen.Text = "300"
+            ' With no row selected any more, Enter closes the box and saves nothing; the Yes
+            ' queued here answers the next confirmation.
+            frm.lvw1.SelectedItems.Clear()
             Answer(DialogResult.Yes)
+            Press(frm.txtfen, Keys.Enter)
+            Assert.False(frm.pan1.Visible)
+            frm.lvw1.Items(0).Selected = True
+            frm.MenuFen.PerformClick()
             Press(frm.txtfen, Keys.Enter)
             Assert.Equal("请输入对应项的份额！", Messages(1))
             Assert.Equal("300", frm.lvw1.Items(0).SubItems(3).Text)

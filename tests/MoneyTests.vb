@@ -131,13 +131,14 @@ Public Class MoneyTests
         End Using
         Assert.Equal({0D, 1000D}, {Charge("a1"), CDec(Scalar("select fe from fundinfo"))})
 
-        Exec("insert into fundlog values('000001','成长',1.5,200,300,'2024-01-02','admin','买入','现金','')")
+        ' Of two equal buys and a sell with the same figures, only the buy chosen goes.
+        Exec("insert into fundlog values('000001','成长',1.5,200,300,'2024-01-02','admin','买入','现金',''),('000001','成长',1.5,200,300,'2024-01-02','admin','买入','现金',''),('000001','成长',1.5,200,300,'2024-01-02','admin','卖出','现金','')")
         Using frm = Open(New FrmFundInOut("in"))
             Answer(DialogResult.Yes)
             DeleteFirst(frm.lvw1, frm.MenuDEL)
         End Using
         Assert.Equal({300D, 800D}, {Cash(), CDec(Scalar("select fe from fundinfo"))})
-        Assert.Equal(0L, Scalar("select count(*) from fundlog"))
+        Assert.Equal("1,1", Scalar("select sum(czlx='买入')||','||sum(czlx='卖出') from fundlog"))
     End Sub
 
     ' Lending takes cash, collecting it back returns it and logs the repayment; only a paid-off
@@ -157,10 +158,13 @@ Public Class MoneyTests
             Assert.Equal(0L, Scalar("select status from lend"))
 
             OnDialog(Of FrmLendDetails)(Sub(d)
+                                             d.txtpaiedmoney.Text = "400"
+                                             d.cmdok.PerformClick()
                                              d.txtpaiedmoney.Text = "300"
                                              d.cmdok.PerformClick()
                                          End Sub)
             DeleteFirst(frm.lvw1, frm.PayLend)
+            Assert.Equal("还款金额必须大于零且不能超过未还金额！", Messages.Last)
             Assert.Equal(0D, Cash())
             Assert.Equal(0D, CDec(Scalar("select moneys from lend where signname='借出'")))
             Assert.Equal(300D, CDec(Scalar("select paiedmoneys from lend where signname='还款' and status=1")))

@@ -93,15 +93,16 @@ Public Class SystemJobsTests
     Private Shared ReadOnly Known As String() = {"users", "InOut_Item", "InOut_Log", "Syslog", "BankInfo", "PlanMain", "PlanDetails", "InOutCharge", "Lend", "CashCharge", "Bankinout_log", "FundInfo", "FundLog", "Plan_Month", "BankChange"}
 
     ' An older database file: today's tables, but Lend with inman/outman and InOut_Log with "memo",
-    ' and one more row in every table: text "column's", amounts by column position, flags 1.
-    Private Shared Function MakeOldDb() As String
+    ' and one more row in every table: text "column's", amounts by column position, flags 1; then
+    ' the given SQL.
+    Private Shared Function MakeOldDb(Optional ByVal more As String = "") As String
         Dim path As String = IO.Path.GetTempFileName()
         Using conn As New SqliteConnection("Data Source=" & path)
             conn.Open()
             Dim run = Function(sql As String) New SqliteCommand(sql, conn).ExecuteNonQuery()
             run(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "account.sql")) &
                 "DROP TABLE Lend; CREATE TABLE Lend(autoid INTEGER PRIMARY KEY AUTOINCREMENT, dates TEXT, operator TEXT, inman TEXT, outman TEXT, moneys CURRENCY, paydate TEXT, status INTEGER, memos TEXT);" &
-                "DROP TABLE InOut_Log; CREATE TABLE InOut_Log(autoid INTEGER PRIMARY KEY AUTOINCREMENT, dates TEXT, operator TEXT, itemname TEXT, moneys CURRENCY, paytype TEXT, logtype TEXT, memo TEXT);")
+                "DROP TABLE InOut_Log; CREATE TABLE InOut_Log(autoid INTEGER PRIMARY KEY AUTOINCREMENT, dates TEXT, operator TEXT, itemname TEXT, moneys CURRENCY, paytype TEXT, logtype TEXT, memo TEXT);" & more)
             For Each t As String In Known
                 Dim cols = OldRows(conn, "pragma table_info(" & t & ")").Where(Function(c) c("name") <> "autoid").ToList
                 run("insert into " & t & "(" & String.Join(",", cols.Select(Function(c) c("name"))) & ") values(" & String.Join(",", cols.Select(
@@ -119,7 +120,7 @@ Public Class SystemJobsTests
 
     <Fact>
     Public Sub MigrationAsksThenReplacesData()
-        Dim old As String = MakeOldDb()
+        Dim old As String = MakeOldDb("insert into InOut_Log (dates,moneys) values('empty',null);")
         Using frm = Open(New FrmDBMove)
             frm.txtpath.Text = old & "x"
             frm.cmdstart.PerformClick()
@@ -135,6 +136,7 @@ Public Class SystemJobsTests
             Assert.Equal("旧数据库分析成功，开始迁移数据...", frm.lst1.Items(1))
             Assert.Equal(frm.lst1.Items.Count - 1, frm.lst1.SelectedIndex)
             Assert.Equal("username's", Scalar("select username from users where rights=1 and password='password''s'"))
+            Assert.Equal(0D, CDec(Scalar("select moneys from inout_log where dates='empty'")))
             Assert.True(MainForm.ISchange)
         End Using
         IO.File.Delete(old)
