@@ -29,7 +29,8 @@ Public Class StartTests
         Exec("insert into inout_item (bh,names,belongtype) values('01','工资','收入'),('02','Tom''s','收入'),('03','Bob''s','支出')")
         Exec("insert into planmain (bh,plantype,defaultplan) values('P1','in',1)")
         Exec("insert into plandetails (bh,itembh,planmoney) values('P1','01',1000)")
-        Exec("insert into inoutcharge values(?,800,'工资','收入'),(?,50,'Tom''s','收入'),(?,30,'Bob''s','支出')", CInt(Format(Today, "yyyyMM")), CInt(Format(Today, "yyyyMM")), CInt(Format(Today, "yyyyMM")))
+        Dim month As Integer = CInt(Format(Today, "yyyyMM"))
+        Exec("insert into inoutcharge values(?,800,'工资','收入'),(?,50,'Tom''s','收入'),(?,30,'Bob''s','支出')", month, month, month)
         Dim main As MainForm = Open(New MainForm)
         Try
             Assert.Equal({"100", "200", "150", "250"}, {main.cash.Text, main.bank.Text, main.fund.Text, main.total.Text})
