@@ -24,10 +24,10 @@ Public Class FrmBankChange
         End If
         Me.dtdate.Value = Today
         Me.txtname.Text = CuserName
-        GetDates()
+        GetDatas()
         ShowText()
     End Sub
-    Friend Sub GetDates()
+    Friend Sub GetDatas()
         DTmain.Clear()
         ' Newest first. ShowText and MenuDEL_Click both depend on this row order.
         DTmain = mdb.RunSelect("select * From bankchange order by dates desc", "dttmp")
@@ -94,7 +94,7 @@ Public Class FrmBankChange
         ' the same Val result so the two sides stay equal.
         mdb.RunInsertOrDelete("update bankinfo set charge=charge+" & Val(Me.txtmoney.Text) & " where account='" & SqlText(Me.cmbbank2.SelectedItem) & "'")
         mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & Val(Me.txtmoney.Text) & " where account='" & SqlText(Me.cmbbank.SelectedItem) & "'")
-        GetDates()
+        GetDatas()
         ShowText()
     End Sub
 
@@ -115,7 +115,7 @@ Public Class FrmBankChange
                 ' source account and is taken off the target account.
                 mdb.RunInsertOrDelete("update bankinfo set charge=charge+" & Val(Convert.ToString(dr("moneys"))) & " where account='" & SqlText(dr("outaccount")) & "'")
                 mdb.RunInsertOrDelete("update bankinfo set charge=charge-" & Val(Convert.ToString(dr("moneys"))) & " where account='" & SqlText(dr("inaccount")) & "'")
-                GetDates()
+                GetDatas()
                 ShowText()
             Catch ex As Exception
                 MsgBox(ex.Message)

@@ -1,7 +1,7 @@
 Public Class FrmBankInOut
     Private mdb As New DB_Access
     Private Opentype As String
-    Private DT30day As New DataTable
+    Private DT180days As New DataTable
     ''' <summary>
     ''' "in" opens the form for deposits; any other value opens it for withdrawals.
     ''' </summary>
@@ -36,21 +36,21 @@ Public Class FrmBankInOut
         Call ShowText()
     End Sub
     Friend Sub GetDatas()
-        DT30day.Clear()
+        DT180days.Clear()
         If Opentype = "in" Then
             ' Dates are compared as yyyy-MM-dd text and must be strictly later, so a record dated
             ' exactly 180 days ago is left out.
-            DT30day = mdb.RunSelect("select * from bankinout_log where dates>'" & Format(Today.AddDays(-180), "yyyy-MM-dd") & "' and types='存款' order by dates desc", "dttmp")
+            DT180days = mdb.RunSelect("select * from bankinout_log where dates>'" & Format(Today.AddDays(-180), "yyyy-MM-dd") & "' and types='存款' order by dates desc", "dttmp")
         Else
-            DT30day = mdb.RunSelect("select * from bankinout_log where dates>'" & Format(Today.AddDays(-180), "yyyy-MM-dd") & "' and types='取款' order by dates desc", "dttmp")
+            DT180days = mdb.RunSelect("select * from bankinout_log where dates>'" & Format(Today.AddDays(-180), "yyyy-MM-dd") & "' and types='取款' order by dates desc", "dttmp")
         End If
     End Sub
     Friend Sub ShowText()
         lvw1.Items.Clear()
-        If DT30day.Rows.Count > 0 Then
+        If DT180days.Rows.Count > 0 Then
             Dim dr As DataRow
             Dim itemx As ListViewItem
-            For Each dr In DT30day.Rows
+            For Each dr In DT180days.Rows
                 itemx = New ListViewItem
                 itemx.Text = dr("dates")
                 itemx.SubItems.Add(dr("operator"))
@@ -60,7 +60,7 @@ Public Class FrmBankInOut
                 itemx.SubItems.Add(dr("memos"))
                 lvw1.Items.Add(itemx)
             Next
-            sta1.Panels(0).Text = "共有" & IIf(Opentype = "in", "存", "取") & "款记录： " & DT30day.Rows.Count
+            sta1.Panels(0).Text = "共有" & IIf(Opentype = "in", "存", "取") & "款记录： " & DT180days.Rows.Count
         Else
             sta1.Panels(0).Text = "没有任何" & IIf(Opentype = "in", "存", "取") & "款记录！"
         End If
@@ -131,8 +131,8 @@ Public Class FrmBankInOut
         Else
             Dim dr As DataRow
             ' The list view has no sorting and ShowText adds one item per row in table order, so
-            ' the selected item's index is also its row index in DT30day.
-            dr = DT30day.Rows.Item(lvw1.SelectedItems.Item(0).Index)
+            ' the selected item's index is also its row index in DT180days.
+            dr = DT180days.Rows.Item(lvw1.SelectedItems.Item(0).Index)
             If dr("types") = "存款" Then
                 ' The log row is deleted first; if nothing was deleted, the balances are left
                 ' alone, so a record's effect is never reversed twice.

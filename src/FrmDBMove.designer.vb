@@ -32,7 +32,7 @@ Partial Class FrmDBMove
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.Button2 = New System.Windows.Forms.Button
         Me.cmdstart = New System.Windows.Forms.Button
-        Me.cmdborrow = New System.Windows.Forms.Button
+        Me.cmdbrowse = New System.Windows.Forms.Button
         Me.txtpath = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.lst1 = New System.Windows.Forms.ListBox
@@ -44,7 +44,7 @@ Partial Class FrmDBMove
         '
         Me.GroupBox1.Controls.Add(Me.Button2)
         Me.GroupBox1.Controls.Add(Me.cmdstart)
-        Me.GroupBox1.Controls.Add(Me.cmdborrow)
+        Me.GroupBox1.Controls.Add(Me.cmdbrowse)
         Me.GroupBox1.Controls.Add(Me.txtpath)
         Me.GroupBox1.Controls.Add(Me.Label1)
         Me.GroupBox1.Location = New System.Drawing.Point(5, 4)
@@ -71,14 +71,14 @@ Partial Class FrmDBMove
         Me.cmdstart.TabIndex = 3
         Me.cmdstart.Text = "开始迁移"
         '
-        'cmdborrow
+        'cmdbrowse
         '
-        Me.cmdborrow.Location = New System.Drawing.Point(341, 19)
-        Me.cmdborrow.Name = "cmdborrow"
-        Me.cmdborrow.Size = New System.Drawing.Size(48, 21)
-        Me.cmdborrow.TabIndex = 2
-        Me.cmdborrow.Text = "浏览"
-        Me.cmdborrow.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.cmdbrowse.Location = New System.Drawing.Point(341, 19)
+        Me.cmdbrowse.Name = "cmdbrowse"
+        Me.cmdbrowse.Size = New System.Drawing.Size(48, 21)
+        Me.cmdbrowse.TabIndex = 2
+        Me.cmdbrowse.Text = "浏览"
+        Me.cmdbrowse.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'txtpath
         '
@@ -131,6 +131,6 @@ Partial Class FrmDBMove
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents cmdborrow As System.Windows.Forms.Button
+    Friend WithEvents cmdbrowse As System.Windows.Forms.Button
 
 End Class

@@ -17,7 +17,7 @@ Public Class FrmDBMove
     ''' <summary>
     ''' Only fills the path box. The file is checked when migration starts.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdborrow.Click
+    Private Sub cmdbrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbrowse.Click
         If OFD.ShowDialog = Windows.Forms.DialogResult.OK Then
             txtpath.Text = OFD.FileName
         End If

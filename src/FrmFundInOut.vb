@@ -39,10 +39,10 @@ Public Class FrmFundInOut
         ElseIf Opentype = "out" Then
             Me.Text = "证券卖出"
         End If
-        Getdate()
+        GetDatas()
         ShowText()
     End Sub
-    Friend Sub Getdate()
+    Friend Sub GetDatas()
         If Opentype = "in" Then
             DTmain.Clear()
             DTmain = mdb.RunSelect("select * from fundlog where czlx='买入' order by rq desc", "dttmp")
@@ -126,7 +126,7 @@ Public Class FrmFundInOut
                 mdb.RunInsertOrDelete("update fundinfo set fe=fe-" & Val(txtfe.Text) & " where dm='" & DTfund.Rows(cmbitem.SelectedIndex)("dm") & "'")
             End If
         End If
-        Getdate()
+        GetDatas()
         ShowText()
         MainForm.ISchange = True
         ' This is disabled so the same trade is not saved twice. Editing an amount or picking a
@@ -209,7 +209,7 @@ Public Class FrmFundInOut
                     comm.ExecuteNonQuery()
                 Next
                 mdb.CloseDataBase()
-                Getdate()
+                GetDatas()
                 ShowText()
                 MainForm.ISchange = True
             End If

@@ -20,7 +20,7 @@ Public Class FrmFundInfo
     Private Sub FrmFundInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtdate.Value = Today
 
-        Call Getdate()
+        Call GetDatas()
         Call ShowText()
     End Sub
 
@@ -28,8 +28,8 @@ Public Class FrmFundInfo
         Call Me.Close()
     End Sub
 
-    Friend Sub Getdate()
-        ' Getdate replaces DTmain with a new table, so ShowText must run after it to show current
+    Friend Sub GetDatas()
+        ' GetDatas replaces DTmain with a new table, so ShowText must run after it to show current
         ' rows.
         DTmain.Clear()
         DTmain = mdb.RunSelect("select * from fundinfo", "dttmp")
@@ -110,7 +110,7 @@ Public Class FrmFundInfo
                 SaveType = "add"
             End If
             MainForm.ISchange = True
-            Call Getdate()
+            Call GetDatas()
             Call ShowText()
 
         Catch ee As Exception
@@ -125,7 +125,7 @@ Public Class FrmFundInfo
                 Dim cmdtext As String = "delete from fundinfo where dm='" & lvw1.SelectedItems(0).Text.Trim.Replace("'", "''") & "'"
                 mdb.RunInsertOrDelete(cmdtext)
                 MainForm.ISchange = True
-                Call Getdate()
+                Call GetDatas()
                 Call ShowText()
             End If
         End If
@@ -195,7 +195,7 @@ Public Class FrmFundInfo
             pan1.Visible = False
             '刷新
             MainForm.ISchange = True
-            Call Getdate()
+            Call GetDatas()
             Call ShowText()
 
         ElseIf e.KeyCode = Keys.Escape Then
@@ -204,7 +204,7 @@ Public Class FrmFundInfo
         End If
     End Sub
 
-    Private Sub lvw1_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvw1.MouseClick
+    Private Sub lvw1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvw1.MouseClick
         If pan1.Visible AndAlso e.Button = MouseButtons.Left Then pan1.Visible = False
     End Sub
 

@@ -7,7 +7,7 @@ Imports System.Data.OleDb
 Public Class FrmInOutLog
     Dim mdb As New DB_Access
     Dim Opentype As String
-    Dim DT3days As New DataTable
+    Dim DT30days As New DataTable
     Dim drdeal As DataRow
     Public Sub New(ByVal _opentype As String)
         MyBase.New()
@@ -64,20 +64,20 @@ Public Class FrmInOutLog
         ShowText()
     End Sub
     Friend Sub GetDatas()
-        DT3days.Clear()
+        DT30days.Clear()
         If Opentype = "in" Then
             ' The 30 days count back from the date in the form, not today. The comparison with
             ' dates relies on their stored yyyy-MM-dd text form.
-            DT3days = mdb.RunSelect("select * from inout_log where logtype='收入' and dates>='" & Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") & "' order by dates desc", "dttmp")
+            DT30days = mdb.RunSelect("select * from inout_log where logtype='收入' and dates>='" & Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") & "' order by dates desc", "dttmp")
         ElseIf Opentype = "out" Then
-            DT3days = mdb.RunSelect("select * from inout_log where logtype='支出' and dates>='" & Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") & "' order by dates desc", "dttmp")
+            DT30days = mdb.RunSelect("select * from inout_log where logtype='支出' and dates>='" & Format(CDate(dtdate.Value).AddDays(-30), "yyyy-MM-dd") & "' order by dates desc", "dttmp")
         End If
     End Sub
     Friend Sub ShowText()
         Try
             lvw1.Items.Clear()
-            If DT3days.Rows.Count > 0 Then
-                For Each dr As DataRow In DT3days.Rows
+            If DT30days.Rows.Count > 0 Then
+                For Each dr As DataRow In DT30days.Rows
                     Dim lvi As New ListViewItem
                     lvi.Text = dr("dates")
                     lvi.SubItems.Add(dr("operator"))
@@ -87,7 +87,7 @@ Public Class FrmInOutLog
                     lvi.SubItems.Add(dr("memos"))
                     lvw1.Items.Add(lvi)
                 Next
-                sta1.Panels(0).Text = "近30日共有收支记录项： " & DT3days.Rows.Count
+                sta1.Panels(0).Text = "近30日共有收支记录项： " & DT30days.Rows.Count
             Else
                 sta1.Panels(0).Text = "近30日没有任何收支记录！"
             End If
@@ -142,16 +142,16 @@ Public Class FrmInOutLog
         ' Example: 2008-09-18 gives 200809. It goes into the months column as a bare number,
         ' without quotes.
         Dim s_date As String = Format(CDate(dtdate.Value), "yyyyMM")
-        Dim pagement As String, cardno As String
+        Dim paytype As String, cardno As String
         If Rcash.Checked Then
-            pagement = "现金" : cardno = ""
+            paytype = "现金" : cardno = ""
         Else
             ' Cash entries store an empty card number, and deleting an entry uses paytype to
             ' decide which balance to restore.
-            pagement = "银行卡" : cardno = cmbbank.SelectedItem
+            paytype = "银行卡" : cardno = cmbbank.SelectedItem
         End If
         If Opentype = "in" Then
-            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,cardno,logtype,memos) values('" & SqlText(dtdate.Text) & "','" & SqlText(txtname.Text) & "','" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & pagement & "','" & SqlText(cardno) & "','收入','" & SqlText(txtmemo.Text) & "')")
+            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,cardno,logtype,memos) values('" & SqlText(dtdate.Text) & "','" & SqlText(txtname.Text) & "','" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & paytype & "','" & SqlText(cardno) & "','收入','" & SqlText(txtmemo.Text) & "')")
             If Rcash.Checked Then
                 If Val(txtmoney.Tag) = 0 Then '未来自定时扣款
                     mdb.RunInsertOrDelete("update cashcharge set moneys=moneys+" & Val(txtmoney.Text))
@@ -174,7 +174,7 @@ Public Class FrmInOutLog
                 End If
             End If
         ElseIf Opentype = "out" Then
-            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,cardno,logtype,memos) values('" & SqlText(dtdate.Text) & "','" & SqlText(txtname.Text) & "','" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & pagement & "','" & SqlText(cardno) & "','支出','" & SqlText(txtmemo.Text) & "')")
+            mdb.RunInsertOrDelete("insert into inout_log (dates,operator,itemname,moneys,paytype,cardno,logtype,memos) values('" & SqlText(dtdate.Text) & "','" & SqlText(txtname.Text) & "','" & SqlText(cmbitem.SelectedItem) & "'," & Val(txtmoney.Text) & ",'" & paytype & "','" & SqlText(cardno) & "','支出','" & SqlText(txtmemo.Text) & "')")
             If Rcash.Checked Then
                 If Val(txtmoney.Tag) = 0 Then '未来自定时扣款
                     mdb.RunInsertOrDelete("update cashcharge set moneys=moneys-" & Val(txtmoney.Text))
@@ -219,10 +219,10 @@ Public Class FrmInOutLog
 #Region "ContextMenu"
     Private Sub MenuDEL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDEL.Click
         If lvw1.SelectedItems.Count > 0 Then
-            ' The list rows are added in DT3days order and the list allows only one selection, so
+            ' The list rows are added in DT30days order and the list allows only one selection, so
             ' the item index picks the same table row. Sorting or filtering the list view would
             ' make this delete a different entry.
-            Dim dr As DataRow = DT3days.Rows(lvw1.SelectedItems(0).Index)
+            Dim dr As DataRow = DT30days.Rows(lvw1.SelectedItems(0).Index)
             ' A result of 0 means no row was removed, so the balances and totals are left alone
             ' rather than reversed twice.
             If mdb.RunInsertOrDelete("delete from inout_log where autoid=" & dr("autoid")) = 0 Then Exit Sub

@@ -13,10 +13,10 @@ Public Class FrmLend
     End Sub
 
     Private Sub FrmLend_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Getdates(0) '默认未平帐
+        GetDatas(0) '默认未平帐
         ShowText()
     End Sub
-    Friend Sub Getdates(ByVal _type As Short)
+    Friend Sub GetDatas(ByVal _type As Short)
         DTmain.Clear()
         ' 0 loads unsettled loans (status=0). Any other value loads history (status<>0).
         If _type = 0 Then
@@ -63,10 +63,10 @@ Public Class FrmLend
             Case "借出"
                 LendOuts()
             Case "历史"
-                Getdates(1)
+                GetDatas(1)
                 ShowText()
             Case "刷新"
-                Getdates(0)
+                GetDatas(0)
                 ShowText()
             Case "退出"
                 Me.Close()
@@ -81,7 +81,7 @@ Public Class FrmLend
         oFrm.ShowDialog()
         Me.Show()
         If HasChange Then
-            Getdates(0)
+            GetDatas(0)
             ShowText()
         End If
     End Sub
@@ -91,7 +91,7 @@ Public Class FrmLend
         oFrm.ShowDialog()
         Me.Show()
         If HasChange Then
-            Getdates(0)
+            GetDatas(0)
             ShowText()
         End If
     End Sub
@@ -102,7 +102,7 @@ Public Class FrmLend
             oFrm.ShowDialog()
             Me.Show()
             If HasChange Then
-                Getdates(0)
+                GetDatas(0)
                 ShowText()
             End If
         End If
@@ -121,7 +121,7 @@ Public Class FrmLend
             Exit Sub
         End If
         Mdb.RunInsertOrDelete("update lend set status=1 where autoid=" & DTmain.Rows(lvw1.SelectedItems(0).Index)("autoid"))
-        Getdates(0)
+        GetDatas(0)
         ShowText()
     End Sub
 
@@ -179,7 +179,7 @@ Public Class FrmLend
                     Mconn.Close()
                 End Try
                 ' This always reloads the unsettled list, even if history was on screen.
-                Getdates(0)
+                GetDatas(0)
                 ShowText()
             End If
         End If

@@ -1,6 +1,6 @@
 Public Class FrmRe_Backup
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbackup.Click
+    Private Sub cmdbackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdbackup.Click
         Dim dbpath As String
         Dim bakpath As String
         Dim bakfilename As String
