@@ -6,7 +6,7 @@ Option Strict Off
 ''' </summary>
 Public Class Frm_ShortPay
     Dim mdb As New DB_Access
-    Dim DT30 As New DataTable, Opentype As String
+    Dim DTmain As New DataTable, Opentype As String
 
     Dim drdeal As DataRow
     Dim Itotal As Decimal
@@ -93,15 +93,15 @@ Public Class Frm_ShortPay
     ''' filter matches the value inserted by cmdok_Click for that mode.
     ''' </summary>
     Friend Sub GetDatas()
-        DT30.Clear()
+        DTmain.Clear()
         If Opentype = "in" Then
-            DT30 = mdb.RunSelect("select * from shortpay where types='in' and status=0 order by dates desc", "dttmp")
+            DTmain = mdb.RunSelect("select * from shortpay where types='in' and status=0 order by dates desc", "dttmp")
         ElseIf Opentype = "out" Then
-            DT30 = mdb.RunSelect("select * from shortpay where types='out' and status=0 order by dates desc", "dttmp")
+            DTmain = mdb.RunSelect("select * from shortpay where types='out' and status=0 order by dates desc", "dttmp")
         ElseIf Opentype = "dealin" Then
-            DT30 = mdb.RunSelect("select * from shortdeal where id=" & drdeal("autoid") & " and types='out'", "dttmp")
+            DTmain = mdb.RunSelect("select * from shortdeal where id=" & drdeal("autoid") & " and types='out'", "dttmp")
         ElseIf Opentype = "dealout" Then
-            DT30 = mdb.RunSelect("select * from shortdeal where id=" & drdeal("autoid") & " and types='in'", "dttmp")
+            DTmain = mdb.RunSelect("select * from shortdeal where id=" & drdeal("autoid") & " and types='in'", "dttmp")
         End If
     End Sub
     ''' <summary>
@@ -113,8 +113,8 @@ Public Class Frm_ShortPay
         Try
             Itotal = 0
             lvw1.Items.Clear()
-            If DT30.Rows.Count > 0 Then
-                For Each dr In DT30.Rows
+            If DTmain.Rows.Count > 0 Then
+                For Each dr In DTmain.Rows
                     ITm = New ListViewItem
                     ITm.Text = dr("dates")
                     ITm.SubItems.Add(dr("operator"))
@@ -126,11 +126,11 @@ Public Class Frm_ShortPay
                     Itotal += dr("moneys")
                 Next
                 If Opentype = "in" Then
-                    sta1.Panels.Item(0).Text = "共有代收记录项： " & DT30.Rows.Count & " 总金额：" & Itotal
+                    sta1.Panels.Item(0).Text = "共有代收记录项： " & DTmain.Rows.Count & " 总金额：" & Itotal
                 ElseIf Opentype = "out" Then
-                    sta1.Panels.Item(0).Text = "共有代付记录项： " & DT30.Rows.Count & " 总金额：" & Itotal
+                    sta1.Panels.Item(0).Text = "共有代付记录项： " & DTmain.Rows.Count & " 总金额：" & Itotal
                 Else
-                    sta1.Panels.Item(0).Text = "共有收支记录项： " & DT30.Rows.Count & " 总金额：" & Itotal
+                    sta1.Panels.Item(0).Text = "共有收支记录项： " & DTmain.Rows.Count & " 总金额：" & Itotal
                 End If
             Else
                 sta1.Panels.Item(0).Text = "没有任何记录！"
@@ -156,7 +156,7 @@ Public Class Frm_ShortPay
         Close()
     End Sub
     Private Sub cmdok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdok.Click  '确定
-        Dim account, cardno, paytype As String, ChangeBz As DialogResult
+        Dim cardno, paytype As String, ChangeBz As DialogResult
         ' Zero, empty and non-numeric input are refused here. Negative amounts pass.
         If Val(Me.txtmoney.Text) = 0 Then
             MsgBox("请输入收支项目的金额！", MsgBoxStyle.Exclamation)
@@ -170,7 +170,6 @@ Public Class Frm_ShortPay
             End If
         End If
 
-        account = Format(CDate(dtdate.Value), "yyyyMM")
         If Rcash.Checked Then
             paytype = "现金" : cardno = ""
         Else
@@ -250,13 +249,13 @@ Public Class Frm_ShortPay
     End Sub
 
     ''' <summary>
-    ''' The list index maps to a DT30 row only because ShowText adds items in DT30 order and the
+    ''' The list index maps to a DTmain row only because ShowText adds items in DTmain order and the
     ''' list is never re-sorted.
     ''' </summary>
     Private Sub MenuDEL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDEL.Click
         Dim dr As DataRow, ua As Short
         If Me.lvw1.SelectedItems.Count > 0 Then
-            dr = DT30.Rows(Me.lvw1.SelectedItems.Item(0).Index)
+            dr = DTmain.Rows(Me.lvw1.SelectedItems.Item(0).Index)
             If Opentype = "in" OrElse Opentype = "out" Then
                 ua = mdb.RunInsertOrDelete("delete from shortpay where autoid=" & dr("autoid"))
                 ' If nothing was deleted, the balance is left untouched.
@@ -293,11 +292,11 @@ Public Class Frm_ShortPay
         Dim frmin As Frm_ShortPay, frmout As Frm_ShortPay
         If Me.lvw1.SelectedItems.Count > 0 Then
             If Opentype = "in" Then
-                frmin = New Frm_ShortPay("dealin", DT30.Rows(Me.lvw1.SelectedItems.Item(0).Index))
+                frmin = New Frm_ShortPay("dealin", DTmain.Rows(Me.lvw1.SelectedItems.Item(0).Index))
                 frmin.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
 
             ElseIf Opentype = "out" Then
-                frmout = New Frm_ShortPay("dealout", DT30.Rows(Me.lvw1.SelectedItems.Item(0).Index))
+                frmout = New Frm_ShortPay("dealout", DTmain.Rows(Me.lvw1.SelectedItems.Item(0).Index))
                 frmout.Show() : Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             End If
         End If
@@ -370,7 +369,7 @@ Public Class Frm_ShortPay
         Dim autoid As Integer, ChangeBz As DialogResult
         If Me.lvw1.SelectedItems.Count > 0 Then
             If Opentype = "in" OrElse Opentype = "out" Then
-                autoid = DT30.Rows(Me.lvw1.SelectedItems.Item(0).Index)("autoid")
+                autoid = DTmain.Rows(Me.lvw1.SelectedItems.Item(0).Index)("autoid")
             ElseIf Opentype = "dealin" OrElse Opentype = "dealout" Then
                 autoid = drdeal("autoid")
             End If
