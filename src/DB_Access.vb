@@ -10,8 +10,6 @@ Public Class DB_Access
     End Sub
 
     Sub New(ByVal _ConnectionString As String)
-        ConnString = "Provider=Microsoft.Jet.OLEDB.4.0;User ID=Admin;Jet OLEDB:Database Password='YOUR_DB_PASSWORD';Data Source=" & Application.StartupPath & "\account.mdb"
-        ' The passed connection string replaces the default set on the line above.
         ConnString = _ConnectionString
     End Sub
     '打开数据库

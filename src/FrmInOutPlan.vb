@@ -138,11 +138,9 @@ Public Class FrmInOutPlan
     End Sub
 
     Private Sub tb1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tb1.ButtonClick
-        Dim aa As String = e.Button.Text
-
         ' Buttons are matched by their caption, so changing a button's Text stops its action from
         ' running.
-        Select Case aa
+        Select Case e.Button.Text
             Case "新方案"
                 AddPlan()
             Case "修改"

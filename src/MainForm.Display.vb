@@ -1,5 +1,4 @@
 Imports Microsoft.Win32
-Imports DateText.Forms
 
 Partial Public Class MainForm
   Inherits System.Windows.Forms.Form
@@ -22,7 +21,7 @@ Partial Public Class MainForm
     MyBase.Dispose(disposing)
   End Sub
 
-  Private RunPath As String = "software\\microsoft\\windows\\currentversion\\run"
+  Private RunPath As String = "software\microsoft\windows\currentversion\run"
 #End Region
 
   Dim DTinname As New DataTable   '收入项目表、收入计划表、收入实际表
