@@ -1,4 +1,4 @@
-' Jobs 4-6: income / expense categories, bank accounts, securities.
+' Income / expense categories, bank accounts, securities.
 Public Class BasicDataTests
     Inherits DbTest
 

@@ -1,4 +1,4 @@
-' Jobs 15, 17, 18 and 25: plans for a month, income and expense, money held or paid for others,
+' Plans for a month, income and expense, money held or paid for others,
 ' and the statistics, each through its own form as the main window opens it.
 Public Class LedgerTests
     Inherits DbTest

@@ -1,8 +1,8 @@
-' Jobs 2, 8, 10, 13, 26 and 27: what the main window does itself, through its menus and figures.
-Public Class MainFormJobsTests
+' What the main window does itself, through its menus and figures.
+Public Class MainFormTests
     Inherits DbTest
 
-    Private Const RunPath As String = "software\\microsoft\\windows\\currentversion\\run"
+    Private Const RunPath As String = "software\microsoft\windows\currentversion\run"
     Private Const RunName As String = "家庭财务小管家"
 
     Private Shared Function OpenMain() As MainForm

@@ -1,4 +1,4 @@
-' Jobs 19-23: bank deposits and withdrawals, transfers, security trades, profit and loss, loans.
+' Bank deposits and withdrawals, transfers, security trades, profit and loss, loans.
 Public Class MoneyTests
     Inherits DbTest
     Private Shared Function Charge(ByVal account As String) As Decimal

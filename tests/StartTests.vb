@@ -1,4 +1,4 @@
-' Job 1: the start, the login and the main window's figures.
+' The start, the login and the main window's figures.
 Public Class StartTests
     Inherits DbTest
 

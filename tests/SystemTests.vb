@@ -1,7 +1,7 @@
 Imports Mono.Data.Sqlite
 
-' Jobs 7, 9, 11, 12 and 16: system log, reminders, data migration, backup and restore, notebook.
-Public Class SystemJobsTests
+' System log, reminders, data migration, backup and restore, notebook.
+Public Class SystemTests
     Inherits DbTest
 
     <Fact>
